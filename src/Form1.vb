@@ -13,12 +13,16 @@ Public Class Form1
     Private Sub btnVisualizar_Click(ByVal sender As System.Object,
                                       ByVal e As System.EventArgs) _
                                       Handles btnVisualizar.Click
+        ' Mono leaves the last job's controller on PrintDocument1: with none, the preview sets its own.
+        PrintDocument1.PrintController = Nothing
         PrintPreviewDialog1.ShowDialog()
     End Sub
 
     Private Sub btnImprimir_Click(ByVal sender As System.Object,
                                   ByVal e As System.EventArgs) _
                                   Handles btnImprimir.Click
+        ' Mono's print dialog wraps the controller that PrintDocument1 has: it must be the printer's.
+        PrintDocument1.PrintController = New StandardPrintController()
         If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PrintDocument1.Print()
         End If

@@ -14,25 +14,26 @@ Namespace RichTextBoxPrintCtrl
             Dim selLength As Integer = SelectionLength
             Dim format As New StringFormat(StringFormat.GenericTypographic)
             format.FormatFlags = format.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces
-            ' The layout is in points, which Mono maps alike on the printer and in the preview;
-            ' the margins come in hundredths of an inch.
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            Dim area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F,
-                                       e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+            ' Mono's printer, whose Graphics has the printer's resolution, draws text in points, where
+            ' the margins and the preview have hundredths of an inch.
+            ' That printer keeps one Graphics for all pages, so the scale is undone at the end.
+            Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
+            If e.Graphics.DpiX = e.PageSettings.PrinterResolution.X Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+            Dim area As Rectangle = e.MarginBounds
             Dim y As Single = area.Top
             Dim pos As Integer = charFrom
 
             Do While pos < charTo
                 ' One printed line: up to the line break, or up to the last space that fits in
-                ' the width; a word wider than the page is cut where it reaches the margin.
+                ' the width; a word wider than the page is broken at the margin.
                 Dim fonts As New List(Of Font), colors As New List(Of Color), sizes As New List(Of SizeF)
                 Dim lineWidth As Single = 0, lineHeight As Single = 0, wrapAt As Integer = 0
                 Dim count As Integer = 0, lineBreak As Integer = 0
                 Do While pos + count < charTo
                     Me.Select(pos + count, 1)
                     Dim ch As String = content(pos + count)
-                    ' Sizes are measured, not taken from the font, as Mono's printer draws text
-                    ' larger than the font's own height says.
+                    ' Sizes are measured, not taken from the font: Mono draws text at the size it
+                    ' measures, not at the font's own height.
                     Dim size As SizeF = e.Graphics.MeasureString(If(ch = vbLf, " ", ch), SelectionFont, PointF.Empty, format)
                     lineHeight = Math.Max(lineHeight, size.Height)
                     If ch = vbLf Then
@@ -73,6 +74,7 @@ Namespace RichTextBoxPrintCtrl
                 pos += count + lineBreak
             Loop
 
+            e.Graphics.Restore(state)
             Me.Select(selStart, selLength)
             Return pos
         End Function

@@ -6,13 +6,13 @@ Public Class Form1Tests
         CType(form.Controls(button), Button).PerformClick()
     End Sub
 
-    ' Clicks the button and answers the modal dialog that it opens, again on each tick until
-    ' the dialog has taken the answer.
+    ' Clicks the button and, on each tick while its modal dialog runs, answers the dialog on top,
+    ' again until the dialog has taken the answer.
     Private Shared Sub ClickAndAnswer(form As Form1, button As String, answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                   If dialog.Visible AndAlso dialog.AcceptButton IsNot Nothing Then answer(dialog)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Visible)
+                                   If dialog IsNot form Then answer(dialog)
                                End Sub
         timer.Start()
         Click(form, button)
@@ -20,29 +20,30 @@ Public Class Form1Tests
     End Sub
 
     Private Shared Sub Accept(dialog As Form)
-        CType(dialog.AcceptButton, Button).PerformClick()
+        CType(dialog.AcceptButton, Button)?.PerformClick()
     End Sub
 
     Private Shared Sub Cancel(dialog As Form)
-        CType(dialog.CancelButton, Button).PerformClick()
+        CType(dialog.CancelButton, Button)?.PerformClick()
     End Sub
 
-    ' Counts the pages that PrintDocument1 gives while the action runs.
-    Private Shared Function PagesDuring(form As Form1, action As Action) As Integer
+    ' Counts the pages that PrintDocument1 gives to the preview, or to the printer, while the action runs.
+    Private Shared Function PagesDuring(form As Form1, toPreview As Boolean, action As Action) As Integer
         Dim pages As Integer = 0
-        Dim onPage As PrintPageEventHandler = Sub() pages += 1
+        Dim onPage As PrintPageEventHandler = Sub() If form.PrintDocument1.PrintController.IsPreview = toPreview Then pages += 1
         AddHandler form.PrintDocument1.PrintPage, onPage
         action()
         RemoveHandler form.PrintDocument1.PrintPage, onPage
         Return pages
     End Function
 
-    ' Shows the preview and closes it once its run has ended.
+    ' Shows the preview and closes it, and whatever it shows on top, once its run has ended.
     Private Shared Function PreviewPages(form As Form1) As Integer
-        Dim close As PrintEventHandler = Sub() form.BeginInvoke(New MethodInvoker(AddressOf form.PrintPreviewDialog1.Close))
-        AddHandler form.PrintDocument1.EndPrint, close
-        Dim pages As Integer = PagesDuring(form, Sub() Click(form, "btnVisualizar"))
-        RemoveHandler form.PrintDocument1.EndPrint, close
+        Dim ended As Boolean = False
+        Dim onEnd As PrintEventHandler = Sub() ended = True
+        AddHandler form.PrintDocument1.EndPrint, onEnd
+        Dim pages As Integer = PagesDuring(form, True, Sub() ClickAndAnswer(form, "btnVisualizar", Sub(dialog) If ended Then dialog.Close()))
+        RemoveHandler form.PrintDocument1.EndPrint, onEnd
         Return pages
     End Function
 
@@ -83,7 +84,11 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub Imagem_LoadsTheFileOntoTheClipboardAndCancelChangesNothing()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "imagem-teste.png")
+        ' Mono's file dialog can hang on close while it draws thumbnails of the image files that it
+        ' lists, and it knows them by their extension: the test's image has none of those, in a folder
+        ' of its own.
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        Dim path As String = IO.Path.Combine(IO.Directory.CreateDirectory(folder).FullName, "imagem.dat")
         Using image As New Bitmap(7, 5)
             image.Save(path, Imaging.ImageFormat.Png)
         End Using
@@ -128,13 +133,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Imprimir_AfterAPreviewPrintsAllPagesAgainAndCancelPrintsNothing()
+    Public Sub Imprimir_BetweenPreviewsPrintsAllPagesAndCancelPrintsNothing()
         Using form As New Form1()
             form.Show()
             FillLines(form, 200)
             Dim previewed As Integer = PreviewPages(form)
-            Assert.Equal(previewed, PagesDuring(form, Sub() ClickAndAnswer(form, "btnImprimir", AddressOf Accept)))
-            Assert.Equal(0, PagesDuring(form, Sub() ClickAndAnswer(form, "btnImprimir", AddressOf Cancel)))
+            Assert.Equal(previewed, PagesDuring(form, False, Sub() ClickAndAnswer(form, "btnImprimir", AddressOf Accept)))
+            Assert.Equal(previewed, PreviewPages(form))
+            Assert.Equal(0, PagesDuring(form, False, Sub() ClickAndAnswer(form, "btnImprimir", AddressOf Cancel)))
         End Using
     End Sub
 
