@@ -32,9 +32,10 @@ Namespace RichTextBoxPrintCtrl
                 Do While pos + count < charTo
                     Me.Select(pos + count, 1)
                     Dim ch As String = content(pos + count)
+                    Dim font As Font = SelectionFont
                     ' Sizes are measured, not taken from the font: Mono draws text at the size it
                     ' measures, not at the font's own height.
-                    Dim size As SizeF = e.Graphics.MeasureString(If(ch = vbLf, " ", ch), SelectionFont, PointF.Empty, format)
+                    Dim size As SizeF = e.Graphics.MeasureString(If(ch = vbLf, " ", ch), font, PointF.Empty, format)
                     lineHeight = Math.Max(lineHeight, size.Height)
                     If ch = vbLf Then
                         lineBreak = 1
@@ -44,7 +45,7 @@ Namespace RichTextBoxPrintCtrl
                         If wrapAt > 0 Then count = wrapAt
                         Exit Do
                     End If
-                    fonts.Add(SelectionFont)
+                    fonts.Add(font)
                     colors.Add(SelectionColor)
                     sizes.Add(size)
                     lineWidth += size.Width
