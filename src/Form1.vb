@@ -64,7 +64,12 @@ Public Class Form1
                           Handles btnImagem.Click
 
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            picImagem.Load(OpenFileDialog1.FileName)
+            Try
+                picImagem.Load(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MessageBox.Show("Não foi possível abrir a imagem: " & ex.Message)
+                Exit Sub
+            End Try
             ' Paste inserts the clipboard content at the caret, so the image goes through the
             ' clipboard and replaces whatever the user had there.
             Clipboard.SetImage(picImagem.Image)

@@ -99,6 +99,12 @@ Public Class Form1Tests
             Assert.Equal("antes", Clipboard.GetText())
             Assert.False(Clipboard.ContainsImage())
 
+            ' A file that is no image is refused with a message, and the clipboard keeps its text.
+            form.OpenFileDialog1.FileName = IO.Path.Combine(folder, "notas.txt")
+            IO.File.WriteAllText(form.OpenFileDialog1.FileName, "texto")
+            ClickAndAnswer(form, "btnImagem", AddressOf Accept)
+            Assert.Equal("antes", Clipboard.GetText())
+
             form.OpenFileDialog1.FileName = path
             ClickAndAnswer(form, "btnImagem", AddressOf Accept)
             Assert.True(Clipboard.ContainsImage())
